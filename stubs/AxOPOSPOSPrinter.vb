@@ -1,9 +1,6 @@
 ' Stand-in for the receipt printer device and its OPOS ActiveX control. There is no COM and no
 ' printer here: this plain Windows Forms control models the one printer "PP Demo" with the OPOS
 ' result codes, and writes its paper to standard output.
-Imports System.ComponentModel
-Imports System.Text
-Imports System.Windows.Forms
 
 Namespace AxOposPOSPrinter_1_8_Lib
 

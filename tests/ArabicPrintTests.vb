@@ -1,5 +1,3 @@
-Imports Xunit
-
 Public Class ArabicPrintTests
 
     ' Expected text is given as the hexadecimal codes of its characters.

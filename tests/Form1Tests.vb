@@ -1,9 +1,3 @@
-Imports System.IO
-Imports System.Text
-Imports System.Text.RegularExpressions
-Imports System.Windows.Forms
-Imports Xunit
-
 Public Class Form1Tests
 
     ' What the stand-in printer writes to standard output, one entry a write.
