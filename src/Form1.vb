@@ -379,7 +379,7 @@ Public Class Form1
                 '* Deposit from a customer
                 '
                 sText = "Customer's payment"
-                sProductPrice = sDollar & LTrim(Format(200, "#.00"))
+                sProductPrice = sDollar & LTrim(Format(1000, "#.00"))
                 sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                 .PrintNormal(2, sESC & "|N" & sPrintString & SCrLf)
 
@@ -387,7 +387,7 @@ Public Class Form1
                 '* Change
                 '
                 sText = "Change"
-                sProductPrice = sDollar & LTrim(Format(CDbl(200 - lTotal * 1.05), "#.00"))
+                sProductPrice = sDollar & LTrim(Format(CDbl(1000 - lTotal * 1.05), "#.00"))
                 sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                 .PrintNormal(2, sPrintString & SCrLf)
 
