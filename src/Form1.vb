@@ -153,10 +153,6 @@ Public Class Form1
     ''' when it ends.
     ''' </summary>
     Private Sub cmdTransArabic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransArabic.Click
-        Dim sCRLF As String
-        Dim sESC As String
-        sCRLF = vbCrLf            'Carrier Return and Linefeed
-        sESC = Chr(27)
         'Check if the printer has a Receipt Station.
         With OPOSPOSPrinter1
             If .CapRecPresent = False Then
