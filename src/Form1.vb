@@ -354,7 +354,7 @@ Public Class Form1
                 '
                 sText = "tax   5.0%"
                 ' With lTotal = 600, the tax prints as 30.00 and the total as 630.00.
-                sProductPrice = sDollar & LTrim(Format(CDbl(lTotal * 0.05), "#.00"))
+                sProductPrice = sDollar & LTrim(Format(lTotal * 0.05, "#.00"))
                 sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                 .PrintNormal(2, sESC & "|N" & sESC & "|uC" & sPrintString & SCrLf)
 
@@ -363,7 +363,7 @@ Public Class Form1
                 '* Total column
                 '
                 sText = "total"
-                sProductPrice = sDollar & LTrim(Format(CDbl(lTotal * 1.05), "#.00"))
+                sProductPrice = sDollar & LTrim(Format(lTotal * 1.05, "#.00"))
                 ' "|2C" prints double width, which halves the characters per line. The width is
                 ' halved to keep the price at the right edge, e.g. 42 becomes 21.
                 sPrintString = MakePrintString(.RecLineChars \ 2, sText, sProductPrice)
@@ -383,7 +383,7 @@ Public Class Form1
                 '* Change
                 '
                 sText = "Change"
-                sProductPrice = sDollar & LTrim(Format(CDbl(1000 - lTotal * 1.05), "#.00"))
+                sProductPrice = sDollar & LTrim(Format(1000 - lTotal * 1.05, "#.00"))
                 sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                 .PrintNormal(2, sPrintString & SCrLf)
 
