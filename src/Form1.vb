@@ -86,7 +86,6 @@ Public Class Form1
         If sAnnounce <> "" Then
             TxtPPStatus.Text = sAnnounce
         End If
-        Exit Sub
     End Sub
 
     Private Sub AddList1(ByVal ss As String)
@@ -127,7 +126,6 @@ Public Class Form1
             '
             MakePrintString = sBuf & Space(lRecLineChars - (Len(sBuf) + Len(sPrice))) & sPrice
         End If
-        Exit Function
 
     End Function
 
