@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports System.Text
-Imports System.IO
 
 Public Class Form1
 
