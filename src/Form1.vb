@@ -211,7 +211,7 @@ Public Class Form1
         Dim i, iCounter As Integer
         Dim lTotal As Long
         Dim sProductName(5) As String
-        Dim sPrice(5) As Integer
+        Dim iPrice(5) As Integer
         Dim sDollar As String, sPrintString As String, sProductPrice As String
         Dim SCrLf As String
         Dim sESC As String
@@ -230,15 +230,15 @@ Public Class Form1
             '
             sKey = "4902720005074"                      'bar code data
             sProductName(0) = "apples"                  '1st product
-            sPrice(0) = 10
+            iPrice(0) = 10
             sProductName(1) = "grapes"                  '2nd prduct
-            sPrice(1) = 20
+            iPrice(1) = 20
             sProductName(2) = "bananas"                 '3rd product
-            sPrice(2) = 30
+            iPrice(2) = 30
             sProductName(3) = "lemons"                  '4th product
-            sPrice(3) = 40
+            iPrice(3) = 40
             sProductName(4) = "oranges"                 '5th product
-            sPrice(4) = 50
+            iPrice(4) = 50
 
             '
             'Dollar maek of yen is "\". Mark of Korean Wong is "\". Mark of Others is "$".
@@ -295,10 +295,10 @@ Public Class Form1
                         Exit For        'if error
                     End If
                     sText = sProductName(i)
-                    lTotal = lTotal + sPrice(i)
+                    lTotal = lTotal + iPrice(i)
                     ' Example: 10 formats as "10.00", printed as "$10.00" unless the character set
                     ' is 932 or 949.
-                    sProductPrice = sDollar & LTrim(Format(sPrice(i), "#.00"))
+                    sProductPrice = sDollar & LTrim(Format(iPrice(i), "#.00"))
                     sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                     .PrintNormal(2, sPrintString & SCrLf)
                 Next
@@ -308,8 +308,8 @@ Public Class Form1
                         Exit For        'if error
                     End If
                     sText = sProductName(i)
-                    lTotal = lTotal + sPrice(i)
-                    sProductPrice = sDollar & LTrim(Format(sPrice(i), "#.00"))
+                    lTotal = lTotal + iPrice(i)
+                    sProductPrice = sDollar & LTrim(Format(iPrice(i), "#.00"))
                     sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                     .PrintNormal(2, sPrintString & SCrLf)
                 Next
@@ -319,8 +319,8 @@ Public Class Form1
                         Exit For        'if error
                     End If
                     sText = sProductName(i)
-                    lTotal = lTotal + sPrice(i)
-                    sProductPrice = sDollar & LTrim(Format(sPrice(i), "#.00"))
+                    lTotal = lTotal + iPrice(i)
+                    sProductPrice = sDollar & LTrim(Format(iPrice(i), "#.00"))
                     sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                     .PrintNormal(2, sPrintString & SCrLf)
                 Next
@@ -330,8 +330,8 @@ Public Class Form1
                         Exit For        'if error
                     End If
                     sText = sProductName(i)
-                    lTotal = lTotal + sPrice(i)
-                    sProductPrice = sDollar & LTrim(Format(sPrice(i), "#.00"))
+                    lTotal = lTotal + iPrice(i)
+                    sProductPrice = sDollar & LTrim(Format(iPrice(i), "#.00"))
                     sPrintString = MakePrintString(.RecLineChars, sText, sProductPrice)
                     .PrintNormal(2, sPrintString & SCrLf)
                 Next
